@@ -6,6 +6,7 @@
 ' ASCII name here, so Left and Top survive a restart.
 Namespace My
 
+    ' Named by a string: Mono does not find the type by the full name that GetType would give.
     <Global.System.Configuration.SettingsProvider("小学２年算数.AsciiSectionSettingsProvider, 小学２年算数")>
     Partial Friend NotInheritable Class MySettings
     End Class
