@@ -13,9 +13,8 @@ Public Class Form1
     Const StageCount As Integer = 6   ' 算数問題のステージ数
 
     '位置の復元
-    Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        ' Runs on every resize, so restoring from minimized also snaps the window back to the
-        ' position saved when it was last closed.
+    Private Sub Form1_RestorePosition(sender As Object, e As EventArgs) Handles Me.Load
+        ' Runs once at start, so a window moved and then restored from minimized stays where it is.
         Me.Left = My.Settings.Left
         Me.Top = My.Settings.Top
     End Sub

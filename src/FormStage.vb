@@ -3,9 +3,9 @@ Imports System.Text.Encoding
 
 Public Class FormStage
     Private TenKey As Button
-    Private Sub FormStage_Resize(sender As Object, e As EventArgs) Handles Me.Resize
-        ' Any resize, including the ClientSize set in FormSet1 or FormSet2, moves this form back
-        ' onto Form1's top-left corner.
+    Private Sub FormStage_MoveToForm1(sender As Object, e As EventArgs) Handles Me.Load
+        ' Runs once when the form opens, so it starts on Form1's top-left corner and is not moved
+        ' back there when restored from minimized.
         Me.Left = Form1.Left
         Me.Top = Form1.Top
     End Sub
@@ -474,6 +474,7 @@ Public Class FormStage
                 '線を描く
                 g.DrawLine(pen1, 10, 10, 35, 35)
                 pen1.Dispose()
+                g.Dispose()
         End Select
     End Sub
 
@@ -569,16 +570,16 @@ Public Class FormStage
             '正解音を鳴らす
             Correct.Play()
             Correct.Dispose()
-            ' SelectedText inserts at the current selection instead of replacing Text, so earlier
-            ' lines stay.
-            TxtHistory.SelectedText = Question(QNmbr - 1) & "=" & Ans & Space(2) & "○" & vbCrLf
+            ' AppendText adds at the end wherever the pupil has clicked in the history, so earlier
+            ' lines stay in order.
+            TxtHistory.AppendText(Question(QNmbr - 1) & "=" & Ans & Space(2) & "○" & vbCrLf)
             '正答数を加算
             CorrectAnsCount += 1
         Else
             '不正解音を鳴らす
             Incorrect.Play()
             Incorrect.Dispose()
-            TxtHistory.SelectedText = Question(QNmbr - 1) & "=" & Ans & Space(2) & "×" & vbCrLf
+            TxtHistory.AppendText(Question(QNmbr - 1) & "=" & Ans & Space(2) & "×" & vbCrLf)
         End If
 
         '次の問題で最後ならば，結果を表示

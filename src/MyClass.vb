@@ -125,6 +125,7 @@ Public Class LabelEx
                 If _CustomBorderColor <> Color.FromArgb(171, 173, 179) Then
                     Dim p As Pen = New Pen(_CustomBorderColor)
                     g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+                    p.Dispose()
                 Else
                     ControlPaint.DrawVisualStyleBorder(g, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
                 End If
@@ -160,6 +161,7 @@ Public Class TextBoxEx
                 If _CustomBorderColor <> Color.FromArgb(171, 173, 179) Then
                     Dim p As Pen = New Pen(_CustomBorderColor)
                     g.DrawRectangle(p, 0, 0, Me.Width - 1, Me.Height - 1)
+                    p.Dispose()
                 Else
                     ControlPaint.DrawVisualStyleBorder(g, New Rectangle(0, 0, Me.Width - 1, Me.Height - 1))
                 End If
