@@ -60,7 +60,7 @@ Public Class Form1
         Next
 
         ' GroupBoxの大きさ    GroupBoxの中は50,20　広さ　420×20    全体　420+50+55　全長　（50px * 6）+75
-        GBox.Size = New Size(25 + Lbl(0).Width + 25, (Lbl(1).Location.Y - Lbl(0).Location.Y) * 6 + 75)
+        GBox.Size = New Size(25 + Lbl(0).Width + 25, (Lbl(1).Location.Y - Lbl(0).Location.Y) * StageCount + 75)
 
         ' フォームの大きさ
         Me.ClientSize = New Size(25 + GBox.Width + 25, GBox.Location.Y + GBox.Height + 25)
@@ -96,20 +96,20 @@ Public Class Form1
             End While
             ChallengeMsgSR.Close()
 
-            Dim ChallengeMsg1 As New List(Of String)  ' ステージの数
-            Dim ChallengeMsg2 As New List(Of Integer)   ' 選択回数
+            Dim ChallengeStages As New List(Of String)  ' ステージの数
+            Dim ChallengeCounts As New List(Of Integer)   ' 選択回数
             For Each MsgLine In ChallengeMsg
                 ' Each line is "stage,count"; the count is converted to Integer when it is added.
                 Dim Messages() As String = MsgLine.Split(",")
-                ChallengeMsg1.Add(Messages(0))
-                ChallengeMsg2.Add(Messages(1))
+                ChallengeStages.Add(Messages(0))
+                ChallengeCounts.Add(Messages(1))
             Next
 
-            For Each msg As String In ChallengeMsg1
+            For Each msg As String In ChallengeStages
                 ' The index is the line position, not the number in the first field; a repeated
                 ' first field resolves to the index of its first line.
-                Dim J As Integer = Array.IndexOf(ChallengeMsg1.ToArray, msg)
-                ChallengeTimes(J) = ChallengeMsg2(J)
+                Dim J As Integer = Array.IndexOf(ChallengeStages.ToArray, msg)
+                ChallengeTimes(J) = ChallengeCounts(J)
             Next
 
             ChallengeTimesMark()
@@ -192,16 +192,14 @@ Public Class Form1
 
     Private Sub 成績RTSMI_Click(sender As Object, e As EventArgs) Handles 成績RTSMI.Click
         Const FilePath = "\Parts\result.txt"
-        Dim filepw = Application.StartupPath + FilePath
         ' Runs when the menu opens, so each sub-item is enabled only if its file exists.
-        If System.IO.File.Exists(CStr(filepw)) Then
+        If System.IO.File.Exists(Application.StartupPath + FilePath) Then
             今までの成績RTSMI.Enabled = True
         Else
             今までの成績RTSMI.Enabled = False
         End If
 
-        Dim filepw2 = Application.StartupPath + "\Parts\ChallengeTimes.txt"
-        If System.IO.File.Exists(CStr(filepw2)) Then
+        If System.IO.File.Exists(Application.StartupPath + "\Parts\ChallengeTimes.txt") Then
             成績のクリアCTSMI.Enabled = True
         Else
             成績のクリアCTSMI.Enabled = False
