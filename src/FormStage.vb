@@ -101,41 +101,41 @@ Public Class FormStage
 
         Select Case NowStage
             Case 1
-                Dim CaugQ1 As New GetQues1()
-                Question = CaugQ1.ResultQuestion
-                Answer = CaugQ1.ResultAnswer
+                Dim Ques1 As New GetQues1()
+                Question = Ques1.ResultQuestion
+                Answer = Ques1.ResultAnswer
             Case 2
-                Dim CaugQ2 As New GetQues2()
-                Question = CaugQ2.ResultQuestion
-                Answer = CaugQ2.ResultAnswer
+                Dim Ques2 As New GetQues2()
+                Question = Ques2.ResultQuestion
+                Answer = Ques2.ResultAnswer
             Case 3
-                Dim CaugQ3 As New GetQues3()
-                Question = CaugQ3.ResultQuestion
-                Answer = CaugQ3.ResultAnswer
+                Dim Ques3 As New GetQues3()
+                Question = Ques3.ResultQuestion
+                Answer = Ques3.ResultAnswer
             Case 4
-                Dim CaugQ4 As New GetQues4()
-                Question = CaugQ4.ResultQuestion
-                Answer = CaugQ4.ResultAnswer
+                Dim Ques4 As New GetQues4()
+                Question = Ques4.ResultQuestion
+                Answer = Ques4.ResultAnswer
             Case 5
-                Dim CaugQ5 As New GetQues5()
-                Question = CaugQ5.ResultQuestion
-                Answer = CaugQ5.ResultAnswer
+                Dim Ques5 As New GetQues5()
+                Question = Ques5.ResultQuestion
+                Answer = Ques5.ResultAnswer
             Case 6
-                Dim CaugQ6 As New GetQues6()
-                Question = CaugQ6.ResultQuestion
-                Answer = CaugQ6.ResultAnswer
+                Dim Ques6 As New GetQues6()
+                Question = Ques6.ResultQuestion
+                Answer = Ques6.ResultAnswer
         End Select
         LastQuestionNmbr = Question.Count
         ' The count is appended only once, so calling SelectStage again keeps a single "［n もん］"
         ' suffix.
-        If Not (Text.IndexOf(LastQuestionNmbr.ToString) <> -1) Then
+        If Text.IndexOf(LastQuestionNmbr.ToString) = -1 Then
             Text &= "［" & LastQuestionNmbr.ToString & " もん］"
         End If
     End Sub
 
     Private Sub FormSet1()
-        Dim WkLeftAfterLabelA As Integer = 25
-        Dim WkTopAfterLabelA As Integer = 25
+        Dim WkLeftMargin As Integer = 25
+        Dim WkTopMargin As Integer = 25
         TxtHistory.ReadOnly = True
         TxtHistory.BackColor = SystemColors.Window
 
@@ -163,16 +163,16 @@ Public Class FormStage
         BtnJudge.Size = ButtonSize
 
         'もんだい,答あわせボタンの位置
-        BtnQuestion.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA)
+        BtnQuestion.Location = New Point(WkLeftMargin, WkTopMargin)
         BtnJudge.Location = New Point(BtnQuestion.Location.X + BtnQuestion.Width + 20, BtnQuestion.Location.Y)
 
         '各ラベルの位置
         'Z1ラベルの位置
-        LblExHundredsPlaceUp.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExHundredsPlaceUp.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2))
         'A1ラベルの位置
-        LblExHundredsPlaceA.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 1))
+        LblExHundredsPlaceA.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 1))
         '＋－ラベルの位置
-        LblExSign.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExSign.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         Select Case NowStage
             Case 1, 2, 5
                 LblExSign.Text = "＋"
@@ -181,7 +181,7 @@ Public Class FormStage
         End Select
 
         'C1ラベルの位置
-        LblExHundredsPlaceAns.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
+        LblExHundredsPlaceAns.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
 
         'BlankA,BlankAnsは表示をクリア
         LblExBlankA.Text = ""
@@ -190,22 +190,22 @@ Public Class FormStage
         'Left()+Width()-1だと位置が重なる
 
         'Z2ラベルの位置
-        LblExTensPlaceUp.Location = New Point(WkLeftAfterLabelA + LabelSize.Width - 1, WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExTensPlaceUp.Location = New Point(WkLeftMargin + LabelSize.Width - 1, WkTopMargin + (BtnQuestion.Height * 2))
         'A2ラベルの位置
-        LblExTensPlaceA.Location = New Point(WkLeftAfterLabelA + LabelSize.Width - 1, WkTopAfterLabelA + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
+        LblExTensPlaceA.Location = New Point(WkLeftMargin + LabelSize.Width - 1, WkTopMargin + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
         'B2ラベルの位置
-        LblExTensPlaceB.Location = New Point(WkLeftAfterLabelA + LabelSize.Width - 1, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExTensPlaceB.Location = New Point(WkLeftMargin + LabelSize.Width - 1, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'C2ラベルの位置
-        LblExTensPlaceAns.Location = New Point(WkLeftAfterLabelA + LabelSize.Width - 1, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
+        LblExTensPlaceAns.Location = New Point(WkLeftMargin + LabelSize.Width - 1, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
 
         'Z3ラベルの位置
-        LblExOnesPlaceUp.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExOnesPlaceUp.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2))
         'A3ラベルの位置
-        LblExOnesPlaceA.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
+        LblExOnesPlaceA.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
         'B3ラベルの位置
-        LblExOnesPlaceB.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExOnesPlaceB.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'C3ラベルの位置
-        LblExOnesPlaceAns.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
+        LblExOnesPlaceAns.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3) + LblLine.Height)
 
         LblExTensPlaceAns.BackColor = Color.AliceBlue
         LblExOnesPlaceAns.BackColor = Color.AliceBlue
@@ -232,7 +232,7 @@ Public Class FormStage
         ' 167.
         LblLine.Width = (LabelSize.Width * 3) - 2
         '線の位置を設定
-        LblLine.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3))
+        LblLine.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3))
         '使わないラベルは非表示とする
         'BlankA,BlankAns
         LblExBlankUp.Visible = False
@@ -260,7 +260,7 @@ Public Class FormStage
 
         'フォームサイズを設定
         'バーの高さがWindowsの設定で異なるため調整する
-        Me.ClientSize = New Size(TxtHistory.Location.X + TxtHistory.Width + WkLeftAfterLabelA, LblExOnesPlaceAns.Location.Y + LblExOnesPlaceAns.Height + WkTopAfterLabelA)
+        Me.ClientSize = New Size(TxtHistory.Location.X + TxtHistory.Width + WkLeftMargin, LblExOnesPlaceAns.Location.Y + LblExOnesPlaceAns.Height + WkTopMargin)
         FormBorderStyle = FormBorderStyle.FixedSingle
         ' Takes the outer Size after ClientSize is set, so the limit includes this system's title
         ' bar height.
@@ -269,8 +269,8 @@ Public Class FormStage
     Private Sub FormSet2()
         ' Stage 6 adds a blank column at x = 25, which shifts hundreds, tens and ones to x = 72,
         ' 119 and 166.
-        Dim WkLeftAfterLabelA As Integer = 25
-        Dim WkTopAfterLabelA As Integer = 25
+        Dim WkLeftMargin As Integer = 25
+        Dim WkTopMargin As Integer = 25
         TxtHistory.ReadOnly = True
         TxtHistory.BackColor = SystemColors.Window
 
@@ -295,51 +295,51 @@ Public Class FormStage
         BtnJudge.Size = ButtonSize
 
         'もんだい,答あわせボタンの位置
-        BtnQuestion.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA)
+        BtnQuestion.Location = New Point(WkLeftMargin, WkTopMargin)
         BtnJudge.Location = New Point(BtnQuestion.Location.X + BtnQuestion.Width + 20, BtnQuestion.Location.Y)
 
         'BlankZラベルの位置
-        LblExBlankUp.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExBlankUp.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2))
         'BlankAラベルの位置
-        LblExBlankA.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
+        LblExBlankA.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
 
         '＋－ラベルの位置
-        LblExSign.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExSign.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'BankAnsラベルの位置
-        LblExBlankAns.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
+        LblExBlankAns.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
 
         LblExSign.Text = "－"
 
         'a.Left()+LabelSize.Width-1だと位置が重なる
 
         'Z1の位置
-        LblExHundredsPlaceUp.Location = New Point(WkLeftAfterLabelA + (LabelSize.Width - 1), WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExHundredsPlaceUp.Location = New Point(WkLeftMargin + (LabelSize.Width - 1), WkTopMargin + (BtnQuestion.Height * 2))
         'A1ラベルの位置
-        LblExHundredsPlaceA.Location = New Point(WkLeftAfterLabelA + (LabelSize.Width - 1), WkTopAfterLabelA + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
+        LblExHundredsPlaceA.Location = New Point(WkLeftMargin + (LabelSize.Width - 1), WkTopMargin + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
         'B1ラベルの位置
-        LblExHundredsPlaceB.Location = New Point(WkLeftAfterLabelA + (LabelSize.Width - 1), WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExHundredsPlaceB.Location = New Point(WkLeftMargin + (LabelSize.Width - 1), WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'C1ラベルの位置
-        LblExHundredsPlaceAns.Location = New Point(WkLeftAfterLabelA + (LabelSize.Width - 1), WkTopAfterLabelA + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
+        LblExHundredsPlaceAns.Location = New Point(WkLeftMargin + (LabelSize.Width - 1), WkTopMargin + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
 
         'Z2ラベルの位置
-        LblExTensPlaceUp.Location = New Point(WkLeftAfterLabelA + LabelSize.Width - 1, WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExTensPlaceUp.Location = New Point(WkLeftMargin + LabelSize.Width - 1, WkTopMargin + (BtnQuestion.Height * 2))
         'Z2ラベルの位置
-        LblExTensPlaceUp.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExTensPlaceUp.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2))
         'A2ラベルの位置
-        LblExTensPlaceA.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
+        LblExTensPlaceA.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + (LabelSize.Height - 1))
         'B2ラベルの位置
-        LblExTensPlaceB.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExTensPlaceB.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'C2ラベルの位置
-        LblExTensPlaceAns.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 2), WkTopAfterLabelA + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
+        LblExTensPlaceAns.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 2), WkTopMargin + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
 
         'Z3ラベルの位置
-        LblExOnesPlaceUp.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 3), WkTopAfterLabelA + (BtnQuestion.Height * 2))
+        LblExOnesPlaceUp.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 3), WkTopMargin + (BtnQuestion.Height * 2))
         'A3ラベルの位置
-        LblExOnesPlaceA.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 3), WkTopAfterLabelA + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
+        LblExOnesPlaceA.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 3), WkTopMargin + (BtnQuestion.Height * 2) + LabelSize.Height - 1)
         'B3ラベルの位置
-        LblExOnesPlaceB.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 3), WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
+        LblExOnesPlaceB.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 3), WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 2))
         'C3ラベルの位置
-        LblExOnesPlaceAns.Location = New Point(WkLeftAfterLabelA + ((LabelSize.Width - 1) * 3), WkTopAfterLabelA + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
+        LblExOnesPlaceAns.Location = New Point(WkLeftMargin + ((LabelSize.Width - 1) * 3), WkTopMargin + (BtnQuestion.Height * 2) + LblLine.Height + ((LabelSize.Height - 1) * 3))
 
         '使用する位置を入力できることを表す
         'Z1,Z2,A1,A2,C2,C3ラベルの背景色
@@ -356,7 +356,7 @@ Public Class FormStage
         LblLine.Width = LabelSize.Width * 4 - 3
 
         '線の位置を設定
-        LblLine.Location = New Point(WkLeftAfterLabelA, WkTopAfterLabelA + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3))
+        LblLine.Location = New Point(WkLeftMargin, WkTopMargin + (BtnQuestion.Height * 2) + ((LabelSize.Height - 1) * 3))
 
         '進捗教示のラベルの位置，文字色
         LblProgress.Location = New Point((LblExOnesPlaceA.Location.X + LblExOnesPlaceA.Width + 150), BtnQuestion.Location.Y)
@@ -368,7 +368,7 @@ Public Class FormStage
 
         'フォームサイズを設定
         'バーの高さがWindowsの設定で異なるため調整する
-        Me.ClientSize = New Size(TxtHistory.Location.X + TxtHistory.Width + WkLeftAfterLabelA, LblExOnesPlaceAns.Location.Y + LblExOnesPlaceAns.Height + WkTopAfterLabelA)
+        Me.ClientSize = New Size(TxtHistory.Location.X + TxtHistory.Width + WkLeftMargin, LblExOnesPlaceAns.Location.Y + LblExOnesPlaceAns.Height + WkTopMargin)
         FormBorderStyle = FormBorderStyle.FixedSingle
         MaximumSize = Size
     End Sub
@@ -388,10 +388,10 @@ Public Class FormStage
             .BtnBackSlash.Enabled = False
             ' Location is in this form's client coordinates. Converting it puts the keypad just
             ' right of the clicked cell, one pixel lower.
-            Dim LblH = Me.PointToScreen(EventLbl.Location)
+            Dim LblScreenPos = Me.PointToScreen(EventLbl.Location)
             .StartPosition = FormStartPosition.Manual
-            .Left = LblH.X + EventLbl.Width
-            .Top = LblH.Y + 1
+            .Left = LblScreenPos.X + EventLbl.Width
+            .Top = LblScreenPos.Y + 1
             .ShowDialog()
             ' With evaluated FormSoftwareKey once, so TenKey is still read from this same keypad
             ' after Dispose. The next use of FormSoftwareKey gets a new instance, so the enabled
@@ -424,10 +424,10 @@ Public Class FormStage
         'バックスラッシュキーは使わない
         With FormSoftwareKey
             .BtnBackSlash.Enabled = False
-            Dim LblH = Me.PointToScreen(EventLbl.Location)
+            Dim LblScreenPos = Me.PointToScreen(EventLbl.Location)
             .StartPosition = FormStartPosition.Manual
-            .Left = LblH.X + EventLbl.Width
-            .Top = LblH.Y + 1
+            .Left = LblScreenPos.X + EventLbl.Width
+            .Top = LblScreenPos.Y + 1
             .ShowDialog()
             .Dispose()
             TenKey = .TenKey
@@ -456,10 +456,10 @@ Public Class FormStage
                     End If
                 End If
             Next
-            Dim LblH = Me.PointToScreen(EventLbl.Location)
+            Dim LblScreenPos = Me.PointToScreen(EventLbl.Location)
             .StartPosition = FormStartPosition.Manual
-            .Left = LblH.X + EventLbl.Width
-            .Top = LblH.Y + 1
+            .Left = LblScreenPos.X + EventLbl.Width
+            .Top = LblScreenPos.Y + 1
             .ShowDialog()
             .Dispose()
             TenKey = .TenKey
@@ -501,9 +501,9 @@ Public Class FormStage
                 ' The separator is "+" only when one appears after the first character; otherwise
                 ' the string is split on "-". Each question is expected as "A+B" or "A-B".
                 If Question(QNmbr - 1).IndexOf("+") > 0 Then
-                    SpChar = CChar("+")
+                    SpChar = "+"c
                 Else
-                    SpChar = CChar("-")
+                    SpChar = "-"c
                 End If
                 Dim Str() As String = Question(QNmbr - 1).Split(SpChar)
                 Dim StrA As String = Str(0)
@@ -526,9 +526,9 @@ Public Class FormStage
                 '"+"または"-"を区切り文字として使用
                 Dim SpChar As Char
                 If Question(QNmbr - 1).IndexOf("+") > 0 Then
-                    SpChar = CChar("+")
+                    SpChar = "+"c
                 Else
-                    SpChar = CChar("-")
+                    SpChar = "-"c
                 End If
                 Dim Str() As String = Question(QNmbr - 1).Split(SpChar)
                 Dim StrA As String = Str(0)
