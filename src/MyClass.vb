@@ -79,15 +79,13 @@ Public Class GetQues2
     ''' within a kind.
     ''' </summary>
     Private Sub GetQuestionAndAnswer(DmyList As List(Of String), GetNumber As Integer)
-        Dim Ck As Random = New Random
+        Dim rdm As Random = New Random
         For i As Integer = 0 To GetNumber - 1
-            Dim n As Integer = Ck.Next(0, DmyList.Count)
+            Dim n As Integer = rdm.Next(0, DmyList.Count)
             Question.Add(DmyList(n))
             ' Split on "+" leaves the two operands, which are summed for the answer.
-            Dim Sn() As String = DmyList(n).Split(CChar("+"))
-            Dim Num1 As Integer = CInt(Sn(0))
-            Dim Num2 As Integer = CInt(Sn(1))
-            Answer.Add((Num1 + Num2).ToString)
+            Dim Num() As String = DmyList(n).Split("+"c)
+            Answer.Add((CInt(Num(0)) + CInt(Num(1))).ToString)
             DmyList.RemoveAt(n)
 
         Next
